@@ -234,3 +234,10 @@ Public Class ADXBackstageRegularButton
         RaiseEvent OnClick(Me, Me)
     End Sub
 End Class
+
+''' <summary>
+''' The base of a page that an add-in adds to Outlook's options dialog.
+''' </summary>
+Public Class ADXOlPropertyPage
+    Inherits UserControl
+End Class
