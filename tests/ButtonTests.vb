@@ -36,8 +36,15 @@ Public Class ButtonTests
         Assert.Contains("Die automatische Synchronisation wurde gestartet", Assert.Single(texts))
 
         Reset("ArchiveExePath", Folder & "/missing", "ArchiveAtSrv", Folder & "/srv")
-        texts = Messages(AddressOf Loaded().AdxRbStartArchive.DoClick)
-        Assert.Contains(" UND ", Assert.Single(texts))
+        Dim text As String = Nothing, progress As New Point(-1, -1)
+        WithModal(AddressOf Loaded().AdxRbStartArchive.DoClick, Sub(f)
+                                                                    text = MessageText(f)
+                                                                    progress = Application.OpenForms.OfType(Of ProcessForm)().Single().Location
+                                                                    f.Close()
+                                                                End Sub)
+        Assert.Contains(" UND ", text)
+        Assert.Equal(New Point(0, 0), progress)
+        Assert.Empty(Application.OpenForms.OfType(Of ProcessForm)())
         Assert.Empty(IO.Directory.GetFiles(Folder))
     End Sub
 

@@ -83,10 +83,14 @@ Friend Module Helpers
     Friend Function Messages(ByVal action As Action) As List(Of String)
         Dim texts As New List(Of String)
         WithModal(action, Sub(f)
-                              ' Mono's message box keeps its text in this field.
-                              texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                              texts.Add(MessageText(f))
                               f.Close()
                           End Sub)
         Return texts
+    End Function
+
+    Friend Function MessageText(ByVal box As Form) As String
+        ' Mono's message box keeps its text in this field.
+        Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
     End Function
 End Module
