@@ -2,12 +2,6 @@
 ''' Jobs 3 to 8: the module's buttons, clicked the way the host raises their events.
 ''' </summary>
 Public Class ButtonTests
-    Private Shared Function Loaded(Optional ByVal version As Integer = 16) As AddinModule
-        Dim m As New AddinModule()
-        m.ConnectHost(Nothing, version)
-        Return m
-    End Function
-
     <Fact>
     Public Sub InformationShowsVersion()
         Reset()

@@ -27,6 +27,15 @@ Friend Module Helpers
     End Sub
 
     ''' <summary>
+    ''' A new module, connected the way the host connects it.
+    ''' </summary>
+    Friend Function Loaded(Optional ByVal version As Integer = 16) As AddinModule
+        Dim m As New AddinModule()
+        m.ConnectHost(Nothing, version)
+        Return m
+    End Function
+
+    ''' <summary>
     ''' Writes an executable script named name into the test folder that writes its arguments to
     ''' name.out there.
     ''' </summary>

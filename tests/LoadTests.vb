@@ -9,8 +9,7 @@ Public Class LoadTests
     <Fact>
     Public Sub HostStartShowsGroupsForSettingsAndVersion()
         Reset("HideGroupArchive", "True", "regPrg1", "/tmp/prg1")
-        Dim m As New AddinModule()
-        m.ConnectHost(Nothing, 16)
+        Dim m As AddinModule = Loaded()
         Assert.False(m.AdxRibbonGroupArchive.Visible)
         Assert.True(m.AdxRibbonInfoGrp.Visible)
         Assert.True(m.AdxRbStartPrg1.Visible)
@@ -19,8 +18,7 @@ Public Class LoadTests
         Assert.False(m.dalmeLia.UseForRibbon)
         Assert.False(InContainer(m, m.AdxBuiltInControl1))
 
-        Dim old As New AddinModule()
-        old.ConnectHost(Nothing, 12)
+        Dim old As AddinModule = Loaded(12)
         Assert.True(InContainer(old, old.AdxBuiltInControl1))
         Assert.True(old.dalmeLia.UseForRibbon)
     End Sub
