@@ -357,10 +357,11 @@ Public Class ciConfig_frm
                 End Try
             End If
             FileName = """" & FileName & """"
-            ' Shell starts reg.exe with a hidden window and does not wait. True means the process
-            ' was started, not that the file was written.
-            Shell("reg.exe export """ & Section & """ " & FileName, AppWinStyle.Hide)
-            Return True
+            ' Shell starts reg.exe with a hidden window and waits for it; /y overwrites a file that
+            ' could not be deleted instead of prompting. A trailing backslash is cut from the key, as
+            ' it would escape the closing quote. True means the file was written.
+            Shell("reg.exe export """ & Section.TrimEnd("\"c) & """ " & FileName & " /y", AppWinStyle.Hide, True)
+            Return System.IO.File.Exists(FileName.Trim(""""c))
         Catch Ex As Exception
             MessageBox.Show(Ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False

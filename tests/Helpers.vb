@@ -41,7 +41,7 @@ Friend Module Helpers
     ''' </summary>
     Friend Sub Script(ByVal name As String)
         Dim path As String = Folder & "/" & name
-        File.WriteAllText(path, "#!/bin/sh" & vbLf & "echo ""$@"" > '" & path & ".out'" & vbLf)
+        File.WriteAllText(path, "#!/bin/sh" & vbLf & "printf '%s\n' ""$*"" > '" & path & ".out'" & vbLf)
         Process.Start("chmod", "+x '" & path & "'").WaitForExit()
     End Sub
 

@@ -67,4 +67,23 @@ Public Class OptionsTests
         Assert.Equal("Hide buttons", programsBox)
         Assert.Equal("en", GetSetting("bralaria GmbH", "dalmeLia", "SetLanguage"))
     End Sub
+
+    <Fact>
+    Public Sub ExportSettingsReportsOnlyAWrittenFile()
+        Reset()
+        ' This reg.exe writes its arguments to reg.exe.out, so no other file is ever written.
+        Script("reg.exe")
+        Dim key As String = "HKEY_CURRENT_USER\Software\VB and VBA Program Settings\bralaria GmbH\dalmeLia"
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Folder & ":" & path)
+        Try
+            Using d As New ciConfig_frm()
+                Assert.True(d.ExportSettings(Folder & "/reg.exe.out", key & "\"))
+                Assert.Equal("export " & key & " " & Folder & "/reg.exe.out /y", Ran("reg.exe"))
+                Assert.False(d.ExportSettings(Folder & "/settings.reg", key & "\"))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+    End Sub
 End Class
