@@ -752,7 +752,8 @@ Public Class AddinModule
     End Function
     ''' <summary>
     ''' If the client file is missing and a folder is given, the sync script in that folder is
-    ''' started and the user is asked to retry. Exceptions are swallowed without a message.
+    ''' started and the user is asked to retry. An exception, such as a denied start, is shown in a
+    ''' message.
     ''' </summary>
     Private Sub StartArchive(ByVal strPath As String, ByVal ServerAdress As String, ByVal strParameter As String)
         Try
@@ -792,7 +793,7 @@ Public Class AddinModule
 
             idy.Start()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
