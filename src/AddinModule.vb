@@ -847,6 +847,9 @@ Public Class AddinModule
                     idx.StartInfo.RedirectStandardOutput = False
 
                     idx.Start()
+                Else
+                    MessageBox.Show("Datei " & OOFStartFile & " nicht gefunden." & Environment.NewLine & "Wenden Sie sich an Ihren Administrator.", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 End If
                 MessageBox.Show("Datei " & OOFStartFile & " nicht gefunden. Die automatische Synchronisation wurde gestartet. Versuchen Sie es in wenigen Minuten erneut." & Environment.NewLine & "Wenden Sie sich an Ihren Administrator.", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub

@@ -55,6 +55,9 @@ Public Class ButtonTests
         Reset()
         Assert.Contains("Dateiname nicht angegeben", Assert.Single(Messages(AddressOf Loaded().AdxRbStartOoF.DoClick)))
 
+        Reset("OOFStartFile", Folder & "/missing")
+        Assert.DoesNotContain("gestartet", Assert.Single(Messages(AddressOf Loaded().AdxRbStartOoF.DoClick)))
+
         Reset("OOFStartFile", Folder & "/missing", "OOFPath", Folder & "/srv")
         SyncScript("CI-OOFLite-Sync-Net.VBS")
         Dim texts As List(Of String) = Messages(AddressOf Loaded().AdxCbbStartOoF.DoClick)
