@@ -634,15 +634,15 @@ Public Class AddinModule
     End Sub
     Private Sub DoAbout()
         Try
-            Dim idx As New AboutForm()
+            Dim fAbout As New AboutForm()
 
             ' MyVersion is a fixed string field, not the assembly version.
-            idx.lblVersion.Text = String.Format("Version: {0}", MyVersion)
+            fAbout.lblVersion.Text = String.Format("Version: {0}", MyVersion)
 
-            idx.ShowDialog()
+            fAbout.ShowDialog()
             ' A form shown with ShowDialog is not disposed when it closes, hence the explicit
             ' Dispose.
-            idx.Dispose()
+            fAbout.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try
@@ -672,15 +672,15 @@ Public Class AddinModule
                 End If
             End If
 
-            Dim myProcessx As New Process()
-            myProcessx.StartInfo.FileName = Path
+            Dim myProcess As New Process()
+            myProcess.StartInfo.FileName = Path
             ' Shell execution lets scripts and documents open with their associated program.
             ' RedirectStandardOutput has to stay False, because redirection requires
             ' UseShellExecute to be False.
-            myProcessx.StartInfo.UseShellExecute = True
-            myProcessx.StartInfo.RedirectStandardOutput = False
+            myProcess.StartInfo.UseShellExecute = True
+            myProcess.StartInfo.RedirectStandardOutput = False
 
-            myProcessx.Start()
+            myProcess.Start()
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -761,37 +761,36 @@ Public Class AddinModule
             ' file checks and the start.
             Application.DoEvents()
 
-            Dim strPathX As String = strPath
-            If Not strPathX.ToLower.StartsWith("http") Then
-                If Not System.IO.File.Exists(strPathX) Then
+            If Not strPath.ToLower.StartsWith("http") Then
+                If Not System.IO.File.Exists(strPath) Then
                     If Not String.IsNullOrEmpty(ServerAdress) Then
                         If Not ServerAdress.EndsWith("\") Then ServerAdress = ServerAdress & "\"
                         ' The script name is fixed; only its folder comes from the registry.
-                        Dim Ret As String = ServerAdress & "CI-Archive-Sync-Net.VBS"
-                        If Not System.IO.File.Exists(Ret) Then
-                            MessageBox.Show("Datei " & strPathX & " UND " & Ret & " nicht gefunden." & Environment.NewLine & "Wenden Sie sich an Ihren Administrator.", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Dim syncScript As String = ServerAdress & "CI-Archive-Sync-Net.VBS"
+                        If Not System.IO.File.Exists(syncScript) Then
+                            MessageBox.Show("Datei " & strPath & " UND " & syncScript & " nicht gefunden." & Environment.NewLine & "Wenden Sie sich an Ihren Administrator.", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit Sub
                         End If
-                        Dim idx As New Process()
-                        idx.StartInfo.FileName = Ret
-                        idx.StartInfo.UseShellExecute = True
-                        idx.StartInfo.RedirectStandardOutput = False
+                        Dim syncProcess As New Process()
+                        syncProcess.StartInfo.FileName = syncScript
+                        syncProcess.StartInfo.UseShellExecute = True
+                        syncProcess.StartInfo.RedirectStandardOutput = False
 
-                        idx.Start()
+                        syncProcess.Start()
                     End If
-                    MessageBox.Show("Datei " & strPathX & " nicht gefunden. Die automatische Synchronisation wurde gestartet. Versuchen Sie es in wenigen Minuten erneut." & Environment.NewLine & "Wenden Sie sich an Ihren Administrator.", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Datei " & strPath & " nicht gefunden. Die automatische Synchronisation wurde gestartet. Versuchen Sie es in wenigen Minuten erneut." & Environment.NewLine & "Wenden Sie sich an Ihren Administrator.", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
             End If
 
 
-            Dim idy As New Process()
-            idy.StartInfo.FileName = strPathX
-            idy.StartInfo.UseShellExecute = True
-            idy.StartInfo.RedirectStandardOutput = False
-            idy.StartInfo.Arguments = strParameter
+            Dim archiveProcess As New Process()
+            archiveProcess.StartInfo.FileName = strPath
+            archiveProcess.StartInfo.UseShellExecute = True
+            archiveProcess.StartInfo.RedirectStandardOutput = False
+            archiveProcess.StartInfo.Arguments = strParameter
 
-            idy.Start()
+            archiveProcess.Start()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -841,12 +840,12 @@ Public Class AddinModule
                         MessageBox.Show("Datei " & OOFStartFile & " UND " & myFile & " nicht gefunden." & Environment.NewLine & "Wenden Sie sich an Ihren Administrator.", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub
                     End If
-                    Dim idx As New Process()
-                    idx.StartInfo.FileName = myFile
-                    idx.StartInfo.UseShellExecute = True
-                    idx.StartInfo.RedirectStandardOutput = False
+                    Dim syncProcess As New Process()
+                    syncProcess.StartInfo.FileName = myFile
+                    syncProcess.StartInfo.UseShellExecute = True
+                    syncProcess.StartInfo.RedirectStandardOutput = False
 
-                    idx.Start()
+                    syncProcess.Start()
                 Else
                     MessageBox.Show("Datei " & OOFStartFile & " nicht gefunden." & Environment.NewLine & "Wenden Sie sich an Ihren Administrator.", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
@@ -970,7 +969,7 @@ Public Class AddinModule
         Dim objExplorer As Outlook._Explorer = Nothing
         Dim objSelection As Outlook.Selection = Nothing
         Dim objItem As Outlook._MailItem
-        Dim ItemX As Object = Nothing
+        Dim objSelected As Object = Nothing
         Dim hdr As String = String.Empty
 
         Try
@@ -979,11 +978,11 @@ Public Class AddinModule
 
             ' Selection is 1-based. An empty selection throws here, the bare Catch swallows it and
             ' the function returns an empty string.
-            ItemX = objSelection.Item(1)
+            objSelected = objSelection.Item(1)
 
             ' Items that are not mail items leave hdr empty.
-            If TypeOf ItemX Is Outlook._MailItem Then
-                objItem = ItemX
+            If TypeOf objSelected Is Outlook._MailItem Then
+                objItem = objSelected
                 ' Hosts from major version 12 read the header through PropertyAccessor by late
                 ' binding; older hosts use raw Extended MAPI.
                 If Me.HostMajorVersion >= 12 Then   'OutlookVersion >= 12
@@ -1030,15 +1029,15 @@ Public Class AddinModule
             End If
         Catch
         Finally
-            ' objItem refers to the same object as ItemX, so releasing ItemX covers both.
+            ' objItem refers to the same object as objSelected, so releasing objSelected covers both.
             If objExplorer IsNot Nothing Then
                 Marshal.ReleaseComObject(objExplorer)
             End If
             If objSelection IsNot Nothing Then
                 Marshal.ReleaseComObject(objSelection)
             End If
-            If ItemX IsNot Nothing Then
-                Marshal.ReleaseComObject(ItemX)
+            If objSelected IsNot Nothing Then
+                Marshal.ReleaseComObject(objSelected)
             End If
         End Try
         Return hdr

@@ -24,10 +24,10 @@ Public Class ArchivePropertyPage
 
     Private Sub bnSettings_Click(sender As Object, e As EventArgs) Handles bnSettings.Click
         Try
-            Dim idx As New ciConfig_frm()
-            idx.Init()
-            idx.ShowDialog()
-            idx.Dispose()
+            Dim fConfig As New ciConfig_frm()
+            fConfig.Init()
+            fConfig.ShowDialog()
+            fConfig.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try
