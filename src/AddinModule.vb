@@ -504,15 +504,13 @@ Public Class AddinModule
 
 
         'Get Value DisableOOFCommand / DisableOOFButton
-        Dim bDisableOOFCommand As String
-        Dim bDisableOOFButton As String
-        ' The Boolean is stored in a String as "True" or "False" and converted back by CBool
-        ' below.
+        Dim bDisableOOFCommand As Boolean
+        Dim bDisableOOFButton As Boolean
         bDisableOOFCommand = CBool(GetSetting("bralaria GmbH", "dalmeLia", "DisableOOFCommand", "False"))
         bDisableOOFButton = CBool(GetSetting("bralaria GmbH", "dalmeLia", "DisableOOFButton", "False"))
         bCaptureCommand = CBool(GetSetting("bralaria GmbH", "dalmeLia", "CaptureCommand", "False"))
-        AdxRibbonCommand1.Enabled = Not CBool(bDisableOOFCommand)
-        AdxBackstageView1.Enabled = CBool(bDisableOOFButton)
+        AdxRibbonCommand1.Enabled = Not bDisableOOFCommand
+        AdxBackstageView1.Enabled = bDisableOOFButton
 
 
         'Register Caption LanguageInfobox
@@ -729,7 +727,7 @@ Public Class AddinModule
         ' without an ArchiveAtSrv setting it is just "\".
         If Not Path.EndsWith("\") Then Path = Path & "\"
 
-        Params = GetSetting("bralaria GmbH", "dalmeLia", "ArchiveParams", "").Trim().Trim
+        Params = GetSetting("bralaria GmbH", "dalmeLia", "ArchiveParams", "").Trim()
 
         StartArchive(PathNet, Path, Params)
 
@@ -818,7 +816,7 @@ Public Class AddinModule
 
         ' Checked after placeholder expansion, so a value made only of unset variables also ends
         ' up empty here.
-        If String.IsNullOrEmpty(OOFStartFile.ToLower) Then
+        If String.IsNullOrEmpty(OOFStartFile) Then
             MessageBox.Show("Dateiname nicht angegeben für OOF-Manager!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -1000,14 +998,12 @@ Public Class AddinModule
                 Else
                     Dim olobj As IntPtr = IntPtr.Zero
                     Dim hr As Integer
-                    Dim lpszHdr As String = String.Empty
                     Dim ptrProp As IntPtr = IntPtr.Zero
                     Dim prop As AddinModule.SPropValue
                     Try
                         olobj = Marshal.GetIUnknownForObject(objItem.MAPIOBJECT)
                         hr = AddinModule.MAPI.HrGetOneProp(olobj, AddinModule.MAPI.PR_TRANSPORT_MESSAGE_HEADERS_A, ptrProp)
                         If hr = AddinModule.MAPI.S_OK Then
-                            Dim lpszHdrPtr As IntPtr = IntPtr.Zero
                             prop = CType(Marshal.PtrToStructure(ptrProp, GetType(AddinModule.SPropValue)), AddinModule.SPropValue)
                             ' PtrToStringAnsi copies the characters into a managed string, so hdr
                             ' stays valid after the buffer is freed in the Finally block below.
