@@ -576,16 +576,15 @@ Public Class AddinModule
         AdxRbStartPrg3.Caption = regHeaderPrg3
         AdxCbbStartPrg3.Caption = regHeaderPrg3
 
-        ' Holds True when the DeactivateMultiLanguage setting is False; only then are the German
-        ' and English buttons shown.
-        Dim bDeactivateMultiLanguage As Boolean = Not CBool(GetSetting("bralaria GmbH", "dalmeLia", "DeactivateMultiLanguage", "false"))
-        AdxRBGerman.Visible = bDeactivateMultiLanguage
-        AdxRbEnglish.Visible = bDeactivateMultiLanguage
+        ' Only with multilanguage active are the German and English buttons shown.
+        Dim bMultiLanguage As Boolean = Not CBool(GetSetting("bralaria GmbH", "dalmeLia", "DeactivateMultiLanguage", "false"))
+        AdxRBGerman.Visible = bMultiLanguage
+        AdxRbEnglish.Visible = bMultiLanguage
         ' At startup the Spanish buttons are hidden whatever the settings say.
         AdxRbSpain.Visible = False
 
-        AdxCbbGerman.Visible = bDeactivateMultiLanguage
-        AdxCbbEnglish.Visible = bDeactivateMultiLanguage
+        AdxCbbGerman.Visible = bMultiLanguage
+        AdxCbbEnglish.Visible = bMultiLanguage
         AdxCbbSpain.Visible = False
     End Sub
     ''' <summary>
@@ -899,7 +898,7 @@ Public Class AddinModule
         ' Persists the choice so that the constructor restores it at the next start.
         SaveSetting("bralaria GmbH", "dalmeLia", "SetLanguage", sLng)
     End Sub
-    Private Sub AdxSpain_Click(ByVal sender As Object) Handles AdxCbbSpain.Click
+    Private Sub AdxCbbSpain_Click(ByVal sender As Object) Handles AdxCbbSpain.Click
         cLanguage.myLanguage = "es"
         Setlanguage(cLanguage.myLanguage)
         SetButtonLanguage(cLanguage.myLanguage)

@@ -194,8 +194,8 @@ Public Class ciConfig_frm
             ' SaveSetting of a Boolean stores those words. Any other stored text throws and ends
             ' up in the Catch below.
             cbDeactivateMultiLanguage.Checked = GetSetting("bralaria GmbH", "dalmeLia", "DeactivateMultiLanguage", "false")
-            Dim [cLng] As String = GetSetting("bralaria GmbH", "dalmeLia", "SetLanguage", "de")
-            SetButtonLanguage([cLng].ToLower)
+            Dim sLng As String = GetSetting("bralaria GmbH", "dalmeLia", "SetLanguage", "de")
+            SetButtonLanguage(sLng.ToLower)
             ' Language buttons are greyed out while multilanguage is deactivated. The
             ' CheckedChanged handler keeps this in step afterwards.
             rbEnglish.Enabled = Not cbDeactivateMultiLanguage.Checked
