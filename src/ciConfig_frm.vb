@@ -274,7 +274,7 @@ Public Class ciConfig_frm
     ''' <summary>
     ''' The isLoaded guard keeps the Checked assignments in Init from counting as user edits.
     ''' </summary>
-    Private Sub cb_CheckedChanged(sender As Object, e As EventArgs) Handles cbHideInformation.CheckedChanged, cbHideInformation.CheckedChanged, cbHideArcStart.CheckedChanged, cbHideOOFManager.CheckedChanged, _
+    Private Sub cb_CheckedChanged(sender As Object, e As EventArgs) Handles cbHideInformation.CheckedChanged, cbHideArcStart.CheckedChanged, cbHideOOFManager.CheckedChanged, _
             cbDisableOOF.CheckedChanged, cbDisableBigButton.CheckedChanged, cbCaptureCommand.CheckedChanged, _
             cbHidePrg1.CheckedChanged, cbHidePrg2.CheckedChanged, cbHidePrg3.CheckedChanged
         If isLoaded Then
@@ -287,7 +287,7 @@ Public Class ciConfig_frm
     ''' cbHideGroupArchive and cbHideGroupOOF are handled only here. Click comes from the user, not
     ''' from Checked being set in Init, so loading these two never marks the form as changed.
     ''' </summary>
-    Private Sub cb_Click(sender As Object, e As EventArgs) Handles cbHideInformation.Click, cbHideInformation.Click, cbHideArcStart.Click, cbHideOOFManager.Click, _
+    Private Sub cb_Click(sender As Object, e As EventArgs) Handles cbHideInformation.Click, cbHideArcStart.Click, cbHideOOFManager.Click, _
             cbHideGroupArchive.Click, cbHideGroupOOF.Click, cbHidePrg1.Click, cbHidePrg2.Click, cbHidePrg3.Click
         If isLoaded Then
             changed = True
