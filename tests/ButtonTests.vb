@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 3 to 8: the module's buttons, clicked the way the host raises their events.
+''' The module's buttons, clicked the way the host raises their events.
 ''' </summary>
 Public Class ButtonTests
     <Fact>

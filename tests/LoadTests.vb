@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 2: what the module shows once the host has created and connected it.
+''' What the module shows once the host has created and connected it.
 ''' </summary>
 Public Class LoadTests
     Private Shared Function InContainer(ByVal m As AddinModule, ByVal c As Object) As Boolean

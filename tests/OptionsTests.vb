@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 9: the settings dialog, opened by the button of the options page.
+''' The settings dialog, opened by the button of the options page.
 ''' </summary>
 Public Class OptionsTests
     ''' <summary>

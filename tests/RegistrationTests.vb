@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 
 ''' <summary>
-''' Job 1: the COM register functions list the add-in in Outlook's Addins key and remove it again.
+''' The COM register functions list the add-in in Outlook's Addins key and remove it again.
 ''' </summary>
 Public Class RegistrationTests
     <Fact>
